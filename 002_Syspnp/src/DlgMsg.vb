@@ -1,0 +1,18 @@
+Imports System.Windows.Forms
+Public Class DlgMsg
+    Public TimA As Timer
+    Sub New(ByVal sMsg As String)
+        ' 此调用是设计器所必需的。
+        InitializeComponent()
+        Lbmsg.Text = sMsg
+        ' Closes the dialog after 5000 ms, whether or not Close was clicked.
+        TimA = New Timer
+        AddHandler TimA.Tick, AddressOf Time_Elapsed
+        TimA.Interval = 5000
+        TimA.Start()
+
+    End Sub
+    Private Sub Time_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+End Class
