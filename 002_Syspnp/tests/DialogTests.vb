@@ -23,16 +23,25 @@ Public Class DialogTests
         Return CType(Frm.Controls.Find(sName, True)(0), T)
     End Function
 
-    <Fact>
-    Public Sub FrmChgPwd_AcceptsValidChange()
+    ''' <summary>Fills FrmChgPwd of an account whose password is old'pw1 and clicks OK;
+    ''' returns how many MsgBoxes it showed, and NewPwd.</summary>
+    Private Shared Function ChangePwd(ByVal sOld As String, ByVal sNew As String, ByVal sNew2 As String,
+                                      ByRef sNewPwd As String) As Integer
         Using Frm As New FrmChgPwd("stu01", SQLCheck("old'pw1"))
             Frm.Show()
-            Ctl(Of TextBox)(Frm, "TxtPwdOld").Text = "old'pw1"
-            Ctl(Of TextBox)(Frm, "TxtNewPwdA").Text = "new'pw1"
-            Ctl(Of TextBox)(Frm, "TxtNewPwdB").Text = "new'pw1"
-            Assert.Equal(0, ClosingMsgBoxes(Sub() Ctl(Of Button)(Frm, "ButOK").PerformClick()))
-            Assert.Equal("new''pw1", Frm.NewPwd)
+            Ctl(Of TextBox)(Frm, "TxtPwdOld").Text = sOld
+            Ctl(Of TextBox)(Frm, "TxtNewPwdA").Text = sNew
+            Ctl(Of TextBox)(Frm, "TxtNewPwdB").Text = sNew2
+            ChangePwd = ClosingMsgBoxes(Sub() Ctl(Of Button)(Frm, "ButOK").PerformClick())
+            sNewPwd = Frm.NewPwd
         End Using
+    End Function
+
+    <Fact>
+    Public Sub FrmChgPwd_AcceptsValidChange()
+        Dim sNewPwd As String = Nothing
+        Assert.Equal(0, ChangePwd("old'pw1", "new'pw1", "new'pw1", sNewPwd))
+        Assert.Equal("new''pw1", sNewPwd)
     End Sub
 
     <Theory>
@@ -40,14 +49,9 @@ Public Class DialogTests
     <InlineData("old'pw1", "new1", "new1")>
     <InlineData("old'pw1", "newpw01", "newpw02")>
     Public Sub FrmChgPwd_RefusesBadInput(ByVal sOld As String, ByVal sNew As String, ByVal sNew2 As String)
-        Using Frm As New FrmChgPwd("stu01", SQLCheck("old'pw1"))
-            Frm.Show()
-            Ctl(Of TextBox)(Frm, "TxtPwdOld").Text = sOld
-            Ctl(Of TextBox)(Frm, "TxtNewPwdA").Text = sNew
-            Ctl(Of TextBox)(Frm, "TxtNewPwdB").Text = sNew2
-            Assert.Equal(1, ClosingMsgBoxes(Sub() Ctl(Of Button)(Frm, "ButOK").PerformClick()))
-            Assert.Equal("", Frm.NewPwd)
-        End Using
+        Dim sNewPwd As String = Nothing
+        Assert.Equal(1, ChangePwd(sOld, sNew, sNew2, sNewPwd))
+        Assert.Equal("", sNewPwd)
     End Sub
 
     <Fact>
