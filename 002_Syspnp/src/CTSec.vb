@@ -12,6 +12,7 @@ Public Class CTSec
     Sub New(ByVal InitSecond As Long)
         If InitSecond < 0 Then InitSecond = 0
         m_LeftSecond = InitSecond
+        lLastSecond = Now.Second
         ' At 450 ms, every change of the wall-clock second is seen.
         TimSec.Interval = 450
         TimSec.Enabled = (m_LeftSecond > 0)
@@ -23,6 +24,7 @@ Public Class CTSec
         End Get
         Set(ByVal value As Long)
             m_LeftSecond = value
+            lLastSecond = Now.Second
             ' Zero or negative stops the timer; a positive value restarts it.
             TimSec.Enabled = (m_LeftSecond > 0)
         End Set

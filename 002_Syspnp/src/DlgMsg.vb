@@ -15,4 +15,7 @@ Public Class DlgMsg
     Private Sub Time_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
     End Sub
+    Private Sub DlgMsg_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        TimA.Stop()
+    End Sub
 End Class
