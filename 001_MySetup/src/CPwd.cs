@@ -37,7 +37,7 @@ namespace MySetup
                 }
                 else
                 {
-                    result = IPAddress.TryParse(sIP, out IPAddress none);
+                    result = IPAddress.TryParse(sIP, out _);
                 }
             }
             catch (Exception ex)
@@ -69,11 +69,11 @@ namespace MySetup
         public static string GetTmpPath()
         {
             string result;
-            string Buffer = new string('\0', 260);
-            int lngPtr = GetTempPath(260, ref Buffer);
-            if (lngPtr != 0)
+            string Buffer = new string('\0', MAX_PATH);
+            int nLength = GetTempPath(MAX_PATH, ref Buffer);
+            if (nLength != 0)
             {
-                result = Strings.Left(Buffer, checked(Strings.InStr(Buffer, "\0", CompareMethod.Binary) - 1));
+                result = Strings.Left(Buffer, Strings.InStr(Buffer, "\0", CompareMethod.Binary) - 1);
                 if (!result.EndsWith("\\"))
                 {
                     result += "\\";
@@ -98,11 +98,11 @@ namespace MySetup
             bool result = false;
             try
             {
-                Microsoft.VisualBasic.FileSystem.FileClose(new int[0]);
-                short Fh = checked((short)Microsoft.VisualBasic.FileSystem.FreeFile());
-                Microsoft.VisualBasic.FileSystem.FileOpen((int)Fh, sFileName, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1);
-                Microsoft.VisualBasic.FileSystem.PrintLine((int)Fh, sWrite);
-                Microsoft.VisualBasic.FileSystem.FileClose(new int[] { (int)Fh });
+                Microsoft.VisualBasic.FileSystem.FileClose();
+                int Fh = Microsoft.VisualBasic.FileSystem.FreeFile();
+                Microsoft.VisualBasic.FileSystem.FileOpen(Fh, sFileName, OpenMode.Output);
+                Microsoft.VisualBasic.FileSystem.PrintLine(Fh, sWrite);
+                Microsoft.VisualBasic.FileSystem.FileClose(Fh);
                 result = true;
             }
             catch (Exception ex)
@@ -119,10 +119,10 @@ namespace MySetup
         public static string GetWinpath()
         {
             string result;
-            string lpBuffer = new string('\0', 260);
+            string lpBuffer = new string('\0', MAX_PATH);
             try
             {
-                int nSize = GetWindowsDirectory(ref lpBuffer, 260);
+                int nSize = GetWindowsDirectory(ref lpBuffer, MAX_PATH);
                 if (nSize != 0)
                 {
                     lpBuffer = lpBuffer.Substring(0, nSize);
@@ -231,42 +231,42 @@ namespace MySetup
         /// <param name="index">索引</param>
         public static bool SaveSet(string sPara, int index = 0)
         {
-            if (unchecked(index < 0 | index > 5))
+            if (index < 0 || index > 5)
             {
                 return false;
             }
-            string text = "";
-            string text2 = DataPath();
+            string path = "";
+            string dir = DataPath();
             bool result;
             try
             {
-                if (!Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(text2))
+                if (!Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(dir))
                 {
-                    Microsoft.VisualBasic.FileIO.FileSystem.CreateDirectory(text2);
+                    Microsoft.VisualBasic.FileIO.FileSystem.CreateDirectory(dir);
                 }
-                if (Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(text2))
+                if (Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(dir))
                 {
-                    Microsoft.VisualBasic.FileIO.FileSystem.GetDirectoryInfo(text2).Attributes = FileAttributes.Hidden;
+                    Microsoft.VisualBasic.FileIO.FileSystem.GetDirectoryInfo(dir).Attributes = FileAttributes.Hidden;
                 }
-                text = text2 + "\\Server.dat";
-                string[] array = new string[6];
-                if (File.Exists(text))
+                path = dir + "\\Server.dat";
+                string[] lines = new string[6];
+                if (File.Exists(path))
                 {
-                    array = File.ReadAllLines(text);
+                    lines = File.ReadAllLines(path);
                 }
-                if (array.Length < 6)
+                if (lines.Length < 6)
                 {
-                    Array.Resize(ref array, 6);
+                    Array.Resize(ref lines, 6);
                 }
-                array[index] = EnCodeB(sPara);
-                if (File.Exists(text))
+                lines[index] = EnCodeB(sPara);
+                if (File.Exists(path))
                 {
-                    File.SetAttributes(text, FileAttributes.Normal);
+                    File.SetAttributes(path, FileAttributes.Normal);
                 }
-                File.WriteAllLines(text, array, Encoding.UTF8);
-                if (File.Exists(text))
+                File.WriteAllLines(path, lines, Encoding.UTF8);
+                if (File.Exists(path))
                 {
-                    File.SetAttributes(text, FileAttributes.Hidden | FileAttributes.System);
+                    File.SetAttributes(path, FileAttributes.Hidden | FileAttributes.System);
                 }
                 result = true;
             }
@@ -286,7 +286,7 @@ namespace MySetup
         {
             bool result;
             string path = "";
-            string text = DataPath();
+            string dir = DataPath();
             try
             {
                 if (sData == null)
@@ -295,22 +295,20 @@ namespace MySetup
                 }
                 else
                 {
-                    if (!Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(text))
+                    if (!Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(dir))
                     {
-                        Microsoft.VisualBasic.FileIO.FileSystem.CreateDirectory(text);
+                        Microsoft.VisualBasic.FileIO.FileSystem.CreateDirectory(dir);
                     }
-                    if (Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(text))
+                    if (Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(dir))
                     {
-                        Microsoft.VisualBasic.FileIO.FileSystem.GetDirectoryInfo(text).Attributes = FileAttributes.Hidden;
+                        Microsoft.VisualBasic.FileIO.FileSystem.GetDirectoryInfo(dir).Attributes = FileAttributes.Hidden;
                     }
-                    path = text + "\\Server.dat";
+                    path = dir + "\\Server.dat";
                     if (File.Exists(path))
                     {
                         File.SetAttributes(path, FileAttributes.Normal);
                     }
-                    int num = 0;
-                    int num2 = checked(sData.Length - 1);
-                    for (int i = num; i <= num2; i = checked(i + 1))
+                    for (int i = 0; i < sData.Length; i++)
                     {
                         if (!string.IsNullOrEmpty(sData[i]))
                         {
@@ -341,24 +339,21 @@ namespace MySetup
         /// <returns>指定内容</returns>
         public static string GetSet(int index)
         {
-            if (unchecked(index < 0 | index > 5))
+            if (index < 0 || index > 5)
             {
                 return null;
             }
-            string[] array;
-            string path;
-            string text = DataPath();
-            path = text + "\\Server.dat";
+            string path = DataPath() + "\\Server.dat";
             if (!File.Exists(path))
             {
                 return null;
             }
-            array = File.ReadAllLines(path, Encoding.UTF8);
-            if (index >= array.Length || string.IsNullOrEmpty(array[index]))
+            string[] lines = File.ReadAllLines(path, Encoding.UTF8);
+            if (index >= lines.Length || string.IsNullOrEmpty(lines[index]))
             {
                 return null;
             }
-            return DEnCodeB(array[index], false);
+            return DEnCodeB(lines[index], false);
         }
 
         /// <summary>
@@ -366,29 +361,24 @@ namespace MySetup
         /// </summary>
         public static string[] GetSet()
         {
-            string[] array;
-            string path;
-            string text = DataPath();
-            path = text + "\\Server.dat";
+            string path = DataPath() + "\\Server.dat";
             if (!File.Exists(path))
             {
                 return null;
             }
-            array = File.ReadAllLines(path, Encoding.UTF8);
-            if (array == null)
+            string[] lines = File.ReadAllLines(path, Encoding.UTF8);
+            if (lines == null)
             {
                 return null;
             }
-            int num = 0;
-            int num2 = checked(array.Length - 1);
-            for (int i = num; i <= num2; i = checked(i + 1))
+            for (int i = 0; i < lines.Length; i++)
             {
-                if (!string.IsNullOrEmpty(array[i]))
+                if (!string.IsNullOrEmpty(lines[i]))
                 {
-                    array[i] = DEnCodeB(array[i], false);
+                    lines[i] = DEnCodeB(lines[i], false);
                 }
             }
-            return array;
+            return lines;
         }
 
         private static string ToBase64(string sInput) =>
