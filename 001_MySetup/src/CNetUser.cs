@@ -8,21 +8,21 @@ namespace MySetup
 {
     public class CNetUser
     {
-        [DllImport("Netapi32.dll", CharSet = System.Runtime.InteropServices.CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
-        private static extern int NetUserAdd([MarshalAs(UnmanagedType.LPWStr)] string servername, int level, ref CNetUser.USER_INFO_1 buf, ref int param_error);
+        [DllImport("Netapi32.dll", CharSet = CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
+        private static extern int NetUserAdd([MarshalAs(UnmanagedType.LPWStr)] string servername, int level, ref USER_INFO_1 buf, ref int param_error);
 
-        [DllImport("netapi32.dll", CharSet = System.Runtime.InteropServices.CharSet.Unicode, CallingConvention = System.Runtime.InteropServices.CallingConvention.StdCall)]
+        [DllImport("netapi32.dll", CharSet = CharSet.Unicode, CallingConvention = CallingConvention.StdCall)]
         public static extern int NetUserChangePassword([MarshalAs(UnmanagedType.LPWStr)] string Domain, [MarshalAs(UnmanagedType.LPWStr)] string User, [MarshalAs(UnmanagedType.LPWStr)] string OldPass, [MarshalAs(UnmanagedType.LPWStr)] string NewPass);
 
-        [DllImport("netapi32.dll", CharSet = System.Runtime.InteropServices.CharSet.Unicode, CallingConvention = System.Runtime.InteropServices.CallingConvention.StdCall)]
+        [DllImport("netapi32.dll", CharSet = CharSet.Unicode, CallingConvention = CallingConvention.StdCall)]
         public static extern int NetUserDel([MarshalAs(UnmanagedType.LPWStr)] string Domain, [MarshalAs(UnmanagedType.LPWStr)] string User);
 
-        [DllImport("netapi32.dll", CharSet = System.Runtime.InteropServices.CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
-        private static extern int NetLocalGroupAddMembers([MarshalAs(UnmanagedType.LPWStr)] string ServerName, [MarshalAs(UnmanagedType.LPWStr)] string GroupName, int Level, ref CNetUser.LOCALGROUP_MEMBERS_INFO_3 buf, int totalentries);
+        [DllImport("netapi32.dll", CharSet = CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
+        private static extern int NetLocalGroupAddMembers([MarshalAs(UnmanagedType.LPWStr)] string ServerName, [MarshalAs(UnmanagedType.LPWStr)] string GroupName, int Level, ref LOCALGROUP_MEMBERS_INFO_3 buf, int totalentries);
 
         public static string AddUser(string UserName, string UserPwd, string Server = "")
         {
-            CNetUser.USER_INFO_1 userInfo = new CNetUser.USER_INFO_1();
+            USER_INFO_1 userInfo = new USER_INFO_1();
             userInfo.Comments = "科普机房管理系统创建用户";
             userInfo.Password = UserPwd.Trim();
             userInfo.HomeDir = "";
@@ -30,12 +30,12 @@ namespace MySetup
             userInfo.Username = UserName.Trim();
             userInfo.Priv = 1;
             userInfo.Flag = 65600;
-            int num = 0;
-            int num2 = CNetUser.NetUserAdd(Server, 1, ref userInfo, ref num);
+            int paramError = 0;
+            int status = NetUserAdd(Server, 1, ref userInfo, ref paramError);
             string result;
-            if (num2 != 0)
+            if (status != 0)
             {
-                result = new Win32Exception(num2).Message;
+                result = new Win32Exception(status).Message;
             }
             else
             {
@@ -56,12 +56,12 @@ namespace MySetup
             bool result;
             try
             {
-                CNetUser.LOCALGROUP_MEMBERS_INFO_3 memberInfo;
+                LOCALGROUP_MEMBERS_INFO_3 memberInfo;
                 memberInfo.DomainUserName = Username;
-                int num = CNetUser.NetLocalGroupAddMembers(ServerName, GroupName, 3, ref memberInfo, 1);
-                if (num != 0)
+                int status = NetLocalGroupAddMembers(ServerName, GroupName, 3, ref memberInfo, 1);
+                if (status != 0)
                 {
-                    Interaction.MsgBox(new Win32Exception(num).Message, MsgBoxStyle.OkOnly, null);
+                    Interaction.MsgBox(new Win32Exception(status).Message, MsgBoxStyle.OkOnly, null);
                     result = false;
                 }
                 else
@@ -78,7 +78,7 @@ namespace MySetup
             return result;
         }
 
-        [StructLayout(LayoutKind.Sequential, CharSet = System.Runtime.InteropServices.CharSet.Unicode)]
+        [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Unicode)]
         private struct USER_INFO_1
         {
             /// <summary>用户帐户名</summary>
@@ -125,7 +125,7 @@ namespace MySetup
             /// <summary>specifies a null-terminated string containing the script path associated with the user account</summary>
             public string Script_Path;
         }
-        [StructLayout(LayoutKind.Sequential, CharSet = System.Runtime.InteropServices.CharSet.Unicode)]
+        [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Unicode)]
         private struct LOCALGROUP_MEMBERS_INFO_3
         {
             /// <summary>

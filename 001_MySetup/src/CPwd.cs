@@ -16,10 +16,10 @@ namespace MySetup
     {
         private const short MAX_PATH = 260;
 
-        [DllImport("Kernel32", EntryPoint = "GetWindowsDirectoryA", CharSet = System.Runtime.InteropServices.CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
+        [DllImport("Kernel32", EntryPoint = "GetWindowsDirectoryA", CharSet = CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
         private static extern int GetWindowsDirectory([MarshalAs(UnmanagedType.VBByRefStr)] ref string lpBuffer, int nSize);
 
-        [DllImport("Kernel32", EntryPoint = "GetTempPathA", CharSet = System.Runtime.InteropServices.CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
+        [DllImport("Kernel32", EntryPoint = "GetTempPathA", CharSet = CharSet.Ansi, ExactSpelling = true, SetLastError = true)]
         private static extern int GetTempPath(int nBufferLength, [MarshalAs(UnmanagedType.VBByRefStr)] ref string lpBuffer);
 
         /// <summary>
