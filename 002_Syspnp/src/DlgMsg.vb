@@ -7,12 +7,12 @@ Public Class DlgMsg
         Lbmsg.Text = sMsg
         ' Closes the dialog after 5000 ms, whether or not Close was clicked.
         TimA = New Timer
-        AddHandler TimA.Tick, AddressOf Time_Elapsed
+        AddHandler TimA.Tick, AddressOf TimA_Tick
         TimA.Interval = 5000
         TimA.Start()
 
     End Sub
-    Private Sub Time_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimA_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
     End Sub
     Private Sub DlgMsg_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed

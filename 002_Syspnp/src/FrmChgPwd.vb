@@ -19,7 +19,7 @@ Public Class FrmChgPwd
         ' 在 InitializeComponent() 调用之后添加任何初始化。
 
     End Sub
-    Private Sub TxtchkPwd_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtNewPwdB.Validated
+    Private Sub TxtNewPwdB_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtNewPwdB.Validated
         If Me.TxtNewPwdB.Text.Trim <> Me.TxtNewPwdA.Text.Trim Then
             MsgBox("验证密码与新密码不符请重新输入！", MsgBoxStyle.Information, My.Application.Info.Title)
             Me.TxtNewPwdA.Text = ""
@@ -27,12 +27,10 @@ Public Class FrmChgPwd
             Me.TxtNewPwdA.Focus()
         End If
     End Sub
-    Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButOK.Click
-        Dim sAcc As String
+    Private Sub ButOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButOK.Click
         Dim sOldPwd As String
         Dim sNewPwd As String
         Dim sNewPwd2 As String
-        sAcc = m_Account
         sOldPwd = SQLCheck(Me.TxtPwdOld.Text)
         sNewPwd = SQLCheck(Me.TxtNewPwdA.Text)
         sNewPwd2 = SQLCheck(Me.TxtNewPwdB.Text)
