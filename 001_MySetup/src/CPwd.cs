@@ -69,11 +69,11 @@ namespace MySetup
         public static string GetTmpPath()
         {
             string result;
-            string Buffer = new string('\0', MAX_PATH);
-            int nLength = GetTempPath(MAX_PATH, ref Buffer);
+            string lpBuffer = new string('\0', MAX_PATH);
+            int nLength = GetTempPath(MAX_PATH, ref lpBuffer);
             if (nLength != 0)
             {
-                result = Strings.Left(Buffer, Strings.InStr(Buffer, "\0", CompareMethod.Binary) - 1);
+                result = Strings.Left(lpBuffer, Strings.InStr(lpBuffer, "\0", CompareMethod.Binary) - 1);
                 if (!result.EndsWith("\\"))
                 {
                     result += "\\";
